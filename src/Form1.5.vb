@@ -1,0 +1,6 @@
+Imports System.Windows.Forms.DataVisualization.Charting
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+End Class
