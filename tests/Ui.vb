@@ -47,11 +47,13 @@ Public Module Ui
     ''' A new main window, connected to a stand-in unit with empty memory (or the given files), with
     ''' no dialog answered yet.
     ''' </summary>
-    Public Function Fresh() As DalveLin.Form1
+    Public Function Fresh(Optional ByVal sameUnit As Boolean = False) As DalveLin.Form1
         answers.Clear()
         Asked.Clear()
-        Eeprom = Path.GetTempFileName()
-        Ram = Path.GetTempFileName()
+        If Not sameUnit Then
+            Eeprom = Path.GetTempFileName()
+            Ram = Path.GetTempFileName()
+        End If
         Environment.SetEnvironmentVariable("PDCI_EEPROM", Eeprom)
         Environment.SetEnvironmentVariable("PDCI_RAM", Ram)
         Environment.SetEnvironmentVariable("PDCI_DEVICE", Nothing)
@@ -63,6 +65,25 @@ Public Module Ui
         Pump(400)
         Return form
     End Function
+
+    ''' <summary>Sets bytes of a memory file of the stand-in unit from addr on.</summary>
+    Public Sub Poke(ByVal file As String, ByVal addr As Integer, ParamArray values As Byte())
+        Dim data As Byte() = IO.File.ReadAllBytes(file)
+        If data.Length < addr + values.Length Then ReDim Preserve data(addr + values.Length - 1)
+        values.CopyTo(data, addr)
+        IO.File.WriteAllBytes(file, data)
+    End Sub
+
+    Public Function Peek(ByVal file As String, ByVal addr As Integer, ByVal count As Integer) As Byte()
+        Dim data As Byte() = IO.File.ReadAllBytes(file)
+        ReDim Preserve data(Math.Max(data.Length, addr + count) - 1)
+        Return data.Skip(addr).Take(count).ToArray()
+    End Function
+
+    ''' <summary>One tick of a form's Timer1, as its timer would run it.</summary>
+    Public Sub Tick(ByVal form As Form)
+        form.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+    End Sub
 
     ''' <summary>Lets the message loop run, with its timers, for the given time.</summary>
     Public Sub Pump(ByVal milliseconds As Integer)
