@@ -122,6 +122,8 @@ Public Module Ui
         For Each dialog As Form In Application.OpenForms
             If Not dialog.Modal OrElse answered.Contains(dialog) Then Continue For
             answered.Add(dialog)
+            ' Mono shows a file dialog's form again for the next ShowDialog: answer it again then.
+            AddHandler dialog.VisibleChanged, Sub(shown, args) If Not dialog.Visible Then answered.Remove(dialog)
             Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Asked.Add(If(message Is Nothing, dialog.Text, CStr(message.GetValue(dialog))))
             If answers.Count > 0 Then
