@@ -299,8 +299,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             max = axis.Maximum
             If Double.IsNaN(min) Then min = If(values.Count = 0, 0, Math.Min(0, values.Min()))
             If Double.IsNaN(max) Then
+                ' Up to the next label step above the data, so that no curve runs along the top.
+                Dim stepSize As Double = If(axis.LabelStyle.Interval > 0, axis.LabelStyle.Interval, axis.Interval)
                 max = If(values.Count = 0, min + 1, values.Max())
-                If axis.Interval > 0 Then max = Math.Ceiling(max / axis.Interval) * axis.Interval
+                If stepSize > 0 Then max = (Math.Floor(max / stepSize) + 1) * stepSize
             End If
             If max <= min Then max = min + 1
         End Sub
