@@ -13,9 +13,16 @@ Public Class FormCalibrateTpsClose
         Form1.Timer1.Enabled = True
     End Sub
 
+    ''' <summary>The box on the Misc tab that OK fills; FormCalibrateTpsOpen fills TpsOpen.</summary>
+    Protected Overridable ReadOnly Property TpsBox As NumericUpDown
+        Get
+            Return Form1.TpsClose
+        End Get
+    End Property
+
     Private Sub ButtonOk_Click(sender As Object, e As EventArgs) Handles ButtonOk.Click
         ' Set as text, like the loaders in device_mod, so the box keeps to its 0 to 1000 range.
-        Form1.TpsClose.Text = LabelTps.Text
+        TpsBox.Text = LabelTps.Text
         Close()
     End Sub
 

@@ -158,15 +158,22 @@ Public Class DeviceTests
                    Assert.False(f.Enabled)
                    Ui.Tick(closed)
                    Assert.Equal("300", closed.LabelTps.Text)
-                   closed.ButtonOk.PerformClick()
-                   Assert.Equal(300D, f.TpsClose.Value)
+                   closed.ButtonCancel.PerformClick()
+                   Assert.Equal(219D, f.TpsClose.Value)
                    Assert.True(f.Enabled AndAlso f.Timer1.Enabled)
 
+                   f.ButtonCalibrateTpsClose.PerformClick()
+                   closed = DalveLin.My.MyProject.Forms.FormCalibrateTpsClose
+                   Ui.Tick(closed)
+                   closed.ButtonOk.PerformClick()
+                   Assert.Equal(300D, f.TpsClose.Value)
+
+                   Ui.Poke(Ui.Ram, 15, &H3, &H84)
                    f.ButtonCalibrateTpsOpen.PerformClick()
                    Dim opened = DalveLin.My.MyProject.Forms.FormCalibrateTpsOpen
                    Ui.Tick(opened)
-                   opened.ButtonCancel.PerformClick()
-                   Assert.Equal(946D, f.TpsOpen.Value)
+                   opened.ButtonOk.PerformClick()
+                   Assert.Equal({300D, 900D}, {f.TpsClose.Value, f.TpsOpen.Value})
                End Sub)
     End Sub
 End Class

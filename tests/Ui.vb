@@ -82,7 +82,11 @@ Public Module Ui
 
     ''' <summary>One tick of a form's Timer1, as its timer would run it.</summary>
     Public Sub Tick(ByVal form As Form)
-        form.GetType().GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+        Dim type As Type = form.GetType()
+        While type.GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) Is Nothing
+            type = type.BaseType
+        End While
+        type.GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
     End Sub
 
     ''' <summary>Lets the message loop run, with its timers, for the given time.</summary>

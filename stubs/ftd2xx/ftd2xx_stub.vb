@@ -110,26 +110,16 @@ Public Module ftd2xx_stub
                     address = args(0) * 256 + args(1)
                     Log("set address " & address)
                     Reply(echo)
-                Case "R"c
-                    Dim b As Byte = Memory("PDCI_EEPROM", EEPROM_SIZE, address, Nothing)
-                    Log("read EEPROM " & address & " = " & b.ToString("X2"))
+                Case "R"c, "r"c
+                    Dim b As Byte = Memory(command = "R"c, address, Nothing)
+                    Log("read " & If(command = "R"c, "EEPROM ", "register ") & address & " = " & b.ToString("X2"))
                     address += 1
                     Reply(b)
-                Case "W"c
-                    Memory("PDCI_EEPROM", EEPROM_SIZE, address, args(0))
-                    Log("write EEPROM " & address & " = " & args(0).ToString("X2"))
-                    address += 1
-                    Reply(echo)
-                Case "r"c
-                    Dim b As Byte = Memory("PDCI_RAM", RAM_SIZE, address, Nothing)
-                    Log("read register " & address & " = " & b.ToString("X2"))
-                    address += 1
-                    Reply(b)
-                Case "w"c
-                    Memory("PDCI_RAM", RAM_SIZE, address, args(0))
-                    Log("write register " & address & " = " & args(0).ToString("X2"))
+                Case "W"c, "w"c
+                    Memory(command = "W"c, address, args(0))
+                    Log("write " & If(command = "W"c, "EEPROM ", "register ") & address & " = " & args(0).ToString("X2"))
                     ' Clearing register 1 resets the PV error code.
-                    If address = 1 AndAlso args(0) = 0 Then Memory("PDCI_RAM", RAM_SIZE, 14, CByte(0))
+                    If command = "w"c AndAlso address = 1 AndAlso args(0) = 0 Then Memory(False, 14, CByte(0))
                     address += 1
                     Reply(echo)
                 Case "S"c
@@ -155,10 +145,12 @@ Public Module ftd2xx_stub
     End Sub
 
     ''' <summary>
-    ''' Reads the byte at addr of the memory file named by the environment variable, or writes
-    ''' value there when it is given. Addresses past the end read as 0 and are not written.
+    ''' Reads the byte at addr of the EEPROM or RAM file, or writes value there when it is given.
+    ''' Addresses past the end read as 0 and are not written.
     ''' </summary>
-    Private Function Memory(variable As String, size As Integer, addr As Integer, value As Byte?) As Byte
+    Private Function Memory(eeprom As Boolean, addr As Integer, value As Byte?) As Byte
+        Dim variable As String = If(eeprom, "PDCI_EEPROM", "PDCI_RAM")
+        Dim size As Integer = If(eeprom, EEPROM_SIZE, RAM_SIZE)
         Dim path As String = Environment.GetEnvironmentVariable(variable)
         If String.IsNullOrEmpty(path) Then path = IO.Path.Combine(IO.Path.GetTempPath(), variable.ToLowerInvariant().Replace("_", "-") & ".bin")
         Dim data(size - 1) As Byte
