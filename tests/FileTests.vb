@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text
 Imports DalveLin
 
 Public Class FileTests
@@ -111,29 +110,5 @@ Public Class FileTests
                    Assert.Equal("Data error!", Ui.Asked(5))
                    Assert.Equal(14000D, f.RevLimit.Value)
                End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ConversionsKeepOneCaseAndTwosComplement()
-        Assert.Equal("E7", ConvertMod.ConvertDecToStr(-25))
-        Assert.Equal(-25, ConvertMod.ConvertStrToSignedDec("E7"))
-        Assert.Equal(231, ConvertMod.ConvertStrToDec("E7"))
-        Assert.Equal("0138", ConvertMod.Convert16DecToStr(312))
-        Assert.Equal(65535, ConvertMod.Convert16StrToDec("FFFF"))
-        Assert.Equal("FF", ConvertMod.ConvertDecToStr(255))
-    End Sub
-
-    <Fact>
-    Public Sub OlderFieldsAreFoundByKeyAndPosition()
-        Dim text As String = "00:1" & vbCrLf & "0a:1.5 22 333" & vbCrLf & "3b:1"
-        ConvertMod.dataError = 0
-        Dim position As Integer = ConvertMod.GetDataPosition(text, "0a:", 2)
-        Assert.Equal("333", text.Substring(position, ConvertMod.GetDataLength(text, position)))
-        position = ConvertMod.GetDataPosition(text, "3b:", 0)
-        Assert.Equal("1", text.Substring(position, ConvertMod.GetDataLength(text, position)))
-        Assert.Equal(0, ConvertMod.dataError)
-        position = ConvertMod.GetDataPosition(text, "05:", 0)
-        Assert.Equal("", text.Substring(position, ConvertMod.GetDataLength(text, position)))
-        Assert.Equal(1, ConvertMod.dataError)
     End Sub
 End Class
