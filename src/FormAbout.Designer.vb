@@ -42,7 +42,6 @@ Partial Class FormAbout
         Me.LabelMaker.Name = "LabelMaker"
         Me.LabelMaker.Size = New System.Drawing.Size(260, 22)
         Me.LabelMaker.TabIndex = 1
-        Me.LabelMaker.Text = "JALVEZO Performance Ignition Systems"
         Me.LabelMaker.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'ButtonOk

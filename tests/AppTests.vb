@@ -53,6 +53,7 @@ Public Class AppTests
                    Dim about = DalveLin.My.MyProject.Forms.FormAbout
                    Assert.True(about.Visible)
                    Assert.Equal("DalveLin 1.0.0.0", about.LabelProduct.Text)
+                   Assert.EndsWith(" - " & about.LabelMaker.Text, f.Text)
                    about.ButtonOk.PerformClick()
                    Assert.False(about.Visible)
                End Sub)
