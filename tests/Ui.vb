@@ -35,7 +35,7 @@ Public Module Ui
     Private Sub MessageLoop()
         invoker = New Control()
         invoker.CreateControl()
-        Dim handle As IntPtr = invoker.Handle
+        Dim handle As IntPtr = invoker.Handle ' Invoke needs the handle made on this thread.
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, AddressOf AnswerDialogs
         timer.Start()
@@ -44,8 +44,8 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' A new main window, connected to a stand-in unit with empty memory (or the given files), with
-    ''' no dialog answered yet.
+    ''' A new main window, connected to a stand-in unit with empty memory (with sameUnit, to the unit
+    ''' of the window before), with no dialog answered yet.
     ''' </summary>
     Public Function Fresh(Optional ByVal sameUnit As Boolean = False) As DalveLin.Form1
         answers.Clear()

@@ -188,7 +188,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits Control
         Implements ISupportInitialize
 
-        Private Shared ReadOnly Palette As Color() = {Color.RoyalBlue, Color.OrangeRed, Color.ForestGreen, Color.Goldenrod, Color.MediumOrchid, Color.DarkCyan}
         Private Const LegendWidth As Integer = 150
 
         Public ReadOnly Property ChartAreas As ChartNamedElementCollection(Of ChartArea)
@@ -210,8 +209,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Private Function SeriesColor(s As Series) As Color
-            If Not s.Color.IsEmpty Then Return s.Color
-            Return Palette(Series.IndexOf(s) Mod Palette.Length)
+            Return If(s.Color.IsEmpty, ForeColor, s.Color)
         End Function
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
