@@ -284,6 +284,7 @@ Module device_mod
             ' previous value and only this generic message is shown.
             MsgBox("Some data points exceed limits.", vbOKOnly, "Error!")
         End Try
+        TakeShownValues(Form1)
     End Sub
 
     ''' <summary>
@@ -292,6 +293,7 @@ Module device_mod
     ''' </summary>
     Public Function CollectCalibration() As String
         Dim calStr As String
+        TakeShownValues(Form1)
         ' The header fills addresses 0 to 8: the two-byte device code, one lock byte, four zero
         ' bytes and two zero bytes. That puts StaticAngle exactly at CALIBRATION_ADDR 9.
         calStr = Convert16DecToStr(DEVICE_CODE)
@@ -1165,6 +1167,21 @@ Module device_mod
         If (dataError = 1) Then
             MsgBox("Data error!", vbOKOnly, "Error!")
         End If
+        TakeShownValues(Form1)
+    End Sub
+
+    ''' <summary>Gives every NumericUpDown in window the value of the text it shows, held to its Minimum to Maximum.</summary>
+    Public Sub TakeShownValues(ByVal window As Control)
+        ' Mono's NumericUpDown can keep an old Value after its Text changes; Windows parses the text when Value is read.
+        Dim shown As Decimal
+        For Each c As Control In window.Controls
+            If TypeOf c Is NumericUpDown AndAlso Decimal.TryParse(c.Text, shown) Then
+                With CType(c, NumericUpDown)
+                    .Value = Math.Min(Math.Max(shown, .Minimum), .Maximum)
+                End With
+            End If
+            TakeShownValues(c)
+        Next
     End Sub
 
     ''' <summary>

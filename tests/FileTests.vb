@@ -46,6 +46,23 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub SaveAsAfterTwoOpensWritesTheSecondFile()
+        Ui.Run(Sub()
+                   Dim f = Ui.Fresh()
+                   f.StaticAngle.Value = 23.5D
+                   f.NrIgnPointsMap1.Value = 10
+                   f.TpsOpen.Value = 910
+                   Dim second As String = IO.File.ReadAllText(SaveAs(f))
+
+                   ' The first file lacks field 05: its "Data error!" takes the OK that Open queues.
+                   f = Open(Open(Ui.Fresh(), OldZee("PDCI-15V", "05")), second)
+                   Assert.True(CType(f.Ign1Tps1Rpm.Rpm(10), NumericUpDown).Enabled)
+                   Assert.False(CType(f.Ign1Tps1Rpm.Rpm(11), NumericUpDown).Enabled)
+                   Assert.EndsWith("ED:" & device_mod.CollectCalibration(), second)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveAsRefusesFallingRpmPoints()
         Ui.Run(Sub()
                    Dim f = Ui.Fresh()
