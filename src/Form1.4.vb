@@ -185,8 +185,11 @@ Partial Public Class Form1
 
         ' The image is stretched to fill the area inside the margins, and its aspect ratio is not
         ' kept. With 1100 x 850 landscape bounds and 100 on every side, it is drawn at 900 x 650
-        ' from (100, 100).
-        e.Graphics.DrawImage(Me.memoryImage, e.PageSettings.Margins.Left, e.PageSettings.Margins.Top, e.PageBounds.Width - e.PageSettings.Margins.Left - e.PageSettings.Margins.Right, e.PageBounds.Height - e.PageSettings.Margins.Top - e.PageSettings.Margins.Bottom)
+        ' from (100, 100). The page is always landscape, so its width is the longer side of the
+        ' bounds (Mono's PageBounds stay portrait).
+        Dim pageWidth As Integer = Math.Max(e.PageBounds.Width, e.PageBounds.Height)
+        Dim pageHeight As Integer = Math.Min(e.PageBounds.Width, e.PageBounds.Height)
+        e.Graphics.DrawImage(Me.memoryImage, e.PageSettings.Margins.Left, e.PageSettings.Margins.Top, pageWidth - e.PageSettings.Margins.Left - e.PageSettings.Margins.Right, pageHeight - e.PageSettings.Margins.Top - e.PageSettings.Margins.Bottom)
     End Sub
 
     Private Sub initPageSetupDialog()
@@ -195,10 +198,12 @@ Partial Public Class Form1
 
     Private Sub printExecute()
 
-        ' Focus moves off the active control and the form is repainted before capture, so the new
-        ' tab is fully drawn in the screenshot.
+        ' Focus moves off the active control, the form is repainted and pending events (the new
+        ' tab's painting, the menu's closing) run before capture, so the screenshot shows the new
+        ' tab fully drawn and no menu.
         IgnMapSw.Focus()
         Me.Refresh()
+        Application.DoEvents()
         ' The capture runs before the print dialog opens, so the dialog is not in the image.
         CaptureScreen()
         If (PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
