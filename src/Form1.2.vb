@@ -290,10 +290,11 @@ Partial Public Class Form1
             Exit Sub
         End Try
 
-        ' The DC value must parse as a number equal to the marker written by Save.
+        ' The DC value must be a number equal to the marker written by Save; an empty or
+        ' non-numeric value is incompatible too.
         str2 = str.Substring(STartPosDev, LenDesc)
 
-        If CDbl(str2) <> &H138 Then
+        If Not IsNumeric(str2) OrElse CDbl(str2) <> &H138 Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If

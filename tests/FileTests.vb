@@ -122,9 +122,12 @@ Public Class FileTests
                    Open(f, "DN:PDCI-15V " & vbCrLf & "DC:311 " & vbCrLf)
                    Assert.Equal("Incompatible data!", Ui.Asked(3))
 
+                   Open(f, "DN:PDCI-15V " & vbCrLf & "DC: " & vbCrLf)
+                   Assert.Equal("Incompatible data!", Ui.Asked(5))
+
                    ' A field that is set as text may be missing; the rest is still loaded.
                    Open(f, OldZee("PDCI-15V", "05"))
-                   Assert.Equal("Data error!", Ui.Asked(5))
+                   Assert.Equal("Data error!", Ui.Asked(7))
                    Assert.Equal(14000D, f.RevLimit.Value)
                End Sub)
     End Sub
