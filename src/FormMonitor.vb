@@ -15,7 +15,8 @@ Public Class FormMonitor
 
 
         ' Failures are counted per tick. Each failure restarts the whole read sequence, and the
-        ' tenth gives up and closes the window.
+        ' tenth gives up and closes the window. Once Exit has been pressed, the window closes
+        ' without another pass.
         Error_count = 0
 
         ' Both timers stay off while the unit is polled so no second tick or main-window poll can
@@ -213,7 +214,7 @@ Start_GetData:
 Skip_Rpm:
         Error_count = Error_count + 1
 
-        If Error_count < 10 Then
+        If Error_count < 10 And ExitButton = 0 Then
             GoTo Start_GetData
         End If
 
