@@ -174,11 +174,14 @@ Partial Public Class Form1
     Private Sub CaptureScreen()
         Dim myGraphics As Graphics = Me.CreateGraphics()
         Dim s As Size = Me.Size
+        If Me.memoryImage IsNot Nothing Then Me.memoryImage.Dispose()
         Me.memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
+        myGraphics.Dispose()
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' This copies the screen, not the form's own drawing, so any window covering the form is
         ' captured too. The area is the whole form including title bar and border.
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
     End Sub
 
     Private Sub printDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument1.PrintPage
