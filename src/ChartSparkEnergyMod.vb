@@ -1,7 +1,7 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Module ChartSparkEnergyMod
-    Public Sub ChartSparEnergyInit()
+    Public Sub ChartSparkEnergyInit()
         With Form1.ChartSparkEnergy
             .Series(0).Name = "Spark Energy"
             .ChartAreas(0).AxisX.Interval = 500
@@ -19,7 +19,7 @@ Module ChartSparkEnergyMod
             .Series(0).BorderWidth = 2
             .Series(0).Color = Color.Red
         End With
-    End Sub 'ChartSparEnergyInit
+    End Sub 'ChartSparkEnergyInit
     ''' <summary>
     ''' There is no Try here, so a conversion failure reaches the caller.
     ''' </summary>

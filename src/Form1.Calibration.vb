@@ -120,7 +120,7 @@ Partial Public Class Form1
         ChartMod.ChartInit()
         ChartPvMod.ChartPvInit()
         ChartPjMapMod.ChartPjInit()
-        ChartSparkEnergyMod.ChartSparEnergyInit()
+        ChartSparkEnergyMod.ChartSparkEnergyInit()
 
         '--------------------------------------------
         ChartMod.DrawIgnChart1()
@@ -230,7 +230,7 @@ Partial Public Class Form1
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         Dim StartPosDesc As UInt32
         Dim LenDesc As UInt32
-        Dim STartPosDev As UInt32
+        Dim StartPosDev As UInt32
         Dim str As String = ""
         Dim str2 As String
         '--------------------------------------------
@@ -272,16 +272,16 @@ Partial Public Class Form1
                 device_mod.ConvertOldZee(str)
                 Exit Sub
             Else
-                STartPosDev = 0
+                StartPosDev = 0
                 ' Linear scan for the tag. If the tag is absent, Substring goes past the end and
                 ' throws, and the Catch reports incompatible data.
-                Do While str.Substring(STartPosDev, 3) <> "DC:"
-                    STartPosDev += 1
+                Do While str.Substring(StartPosDev, 3) <> "DC:"
+                    StartPosDev += 1
                 Loop
-                STartPosDev += 3
+                StartPosDev += 3
 
                 LenDesc = 0
-                Do While str.Substring(STartPosDev + LenDesc, 1) <> " "
+                Do While str.Substring(StartPosDev + LenDesc, 1) <> " "
                     LenDesc += 1
                 Loop
             End If
@@ -292,7 +292,7 @@ Partial Public Class Form1
 
         ' The DC value must be a number equal to the marker written by Save; an empty or
         ' non-numeric value is incompatible too.
-        str2 = str.Substring(STartPosDev, LenDesc)
+        str2 = str.Substring(StartPosDev, LenDesc)
 
         If Not IsNumeric(str2) OrElse CDbl(str2) <> &H138 Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
@@ -300,27 +300,27 @@ Partial Public Class Form1
         End If
 
         Try
-            STartPosDev = 0
+            StartPosDev = 0
             ' Scanning restarts from 0 for each tag, so fields are found by tag and not by fixed
             ' position.
-            Do While str.Substring(STartPosDev, 3) <> "D1:"
-                STartPosDev += 1
+            Do While str.Substring(StartPosDev, 3) <> "D1:"
+                StartPosDev += 1
             Loop
-            STartPosDev += 3
+            StartPosDev += 3
 
             ' Fixed width that matches the 16-character padding applied when saving.
-            TextBoxDescription.Text = str.Substring(STartPosDev, 16)
+            TextBoxDescription.Text = str.Substring(StartPosDev, 16)
 
             IgnMapSw.Focus()
             '---------------------------------------------
-            STartPosDev = 0
-            Do While str.Substring(STartPosDev, 3) <> "ED:"
-                STartPosDev += 1
+            StartPosDev = 0
+            Do While str.Substring(StartPosDev, 3) <> "ED:"
+                StartPosDev += 1
             Loop
-            STartPosDev += 3
+            StartPosDev += 3
 
             ' Everything after "ED:" up to the end of the file is treated as calibration data.
-            device_mod.ShowCalibration(str.Substring(STartPosDev, str.Length - STartPosDev))
+            device_mod.ShowCalibration(str.Substring(StartPosDev, str.Length - StartPosDev))
 
         Catch
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")

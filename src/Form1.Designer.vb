@@ -178,9 +178,9 @@ Partial Class Form1
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintIgnitionMapsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintPVMapsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PrintSolenoidOutoutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PrintPowerJetToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintMiscToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ConnectToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MonitorToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
@@ -1932,7 +1932,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ConnectToolStripMenuItem, Me.AboutToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.MonitorToolStripMenuItem, Me.AboutToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1264, 24)
@@ -1971,7 +1971,7 @@ Partial Class Form1
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintIgnitionMapsToolStripMenuItem1, Me.PrintPVMapsToolStripMenuItem, Me.PrintSolenoidOutoutToolStripMenuItem, Me.PrintMiscToolStripMenuItem})
+        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintIgnitionMapsToolStripMenuItem1, Me.PrintPVMapsToolStripMenuItem, Me.PrintPowerJetToolStripMenuItem, Me.PrintMiscToolStripMenuItem})
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(133, 22)
         Me.ToolStripMenuItem1.Text = "Print"
@@ -1988,11 +1988,11 @@ Partial Class Form1
         Me.PrintPVMapsToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
         Me.PrintPVMapsToolStripMenuItem.Text = "Print PV Maps"
         '
-        'PrintSolenoidOutoutToolStripMenuItem
+        'PrintPowerJetToolStripMenuItem
         '
-        Me.PrintSolenoidOutoutToolStripMenuItem.Name = "PrintSolenoidOutoutToolStripMenuItem"
-        Me.PrintSolenoidOutoutToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
-        Me.PrintSolenoidOutoutToolStripMenuItem.Text = "Print Power Jet"
+        Me.PrintPowerJetToolStripMenuItem.Name = "PrintPowerJetToolStripMenuItem"
+        Me.PrintPowerJetToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
+        Me.PrintPowerJetToolStripMenuItem.Text = "Print Power Jet"
         '
         'PrintMiscToolStripMenuItem
         '
@@ -2000,12 +2000,12 @@ Partial Class Form1
         Me.PrintMiscToolStripMenuItem.Size = New System.Drawing.Size(175, 22)
         Me.PrintMiscToolStripMenuItem.Text = "Print Misc"
         '
-        'ConnectToolStripMenuItem
+        'MonitorToolStripMenuItem
         '
-        Me.ConnectToolStripMenuItem.AccessibleName = "Monitor"
-        Me.ConnectToolStripMenuItem.Name = "ConnectToolStripMenuItem"
-        Me.ConnectToolStripMenuItem.Size = New System.Drawing.Size(62, 20)
-        Me.ConnectToolStripMenuItem.Text = "Monitor"
+        Me.MonitorToolStripMenuItem.AccessibleName = "Monitor"
+        Me.MonitorToolStripMenuItem.Name = "MonitorToolStripMenuItem"
+        Me.MonitorToolStripMenuItem.Size = New System.Drawing.Size(62, 20)
+        Me.MonitorToolStripMenuItem.Text = "Monitor"
         '
         'AboutToolStripMenuItem
         '

@@ -29,9 +29,9 @@ Partial Class Form1
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintIgnitionMapsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintPVMapsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintSolenoidOutoutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPowerJetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintMiscToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ConnectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MonitorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents ChartIgnMap As System.Windows.Forms.DataVisualization.Charting.Chart

@@ -240,7 +240,7 @@ Partial Public Class Form1
         printExecute()
     End Sub
 
-    Private Sub PrintSolenoidOutoutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintSolenoidOutoutToolStripMenuItem.Click
+    Private Sub PrintPowerJetToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintPowerJetToolStripMenuItem.Click
         TabControl1.SelectedTab = TabPowerJet
         printExecute()
     End Sub

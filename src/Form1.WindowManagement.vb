@@ -85,7 +85,7 @@ Label_Status:
 
                 ButtonRead.Enabled = False
                 ButtonProgram.Enabled = False
-                ConnectToolStripMenuItem.Enabled = False
+                MonitorToolStripMenuItem.Enabled = False
 
                 ReadProtect.Visible = False
 
@@ -106,13 +106,13 @@ Label_Status:
                     TextBoxAVRconnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
-                    ConnectToolStripMenuItem.Enabled = True
+                    MonitorToolStripMenuItem.Enabled = True
                 End If
                 If AvrDeviceVerTxt <> "PDCI-15V" Then
                     TextBoxAVRconnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False
-                    ConnectToolStripMenuItem.Enabled = False
+                    MonitorToolStripMenuItem.Enabled = False
                 End If
 
                 TextBoxSoftwareVer.BackColor = Color.SkyBlue
@@ -150,7 +150,7 @@ Label_Exit:
             ButtonRead.Enabled = False
             TabControl1.Enabled = False
             FileToolStripMenuItem.Enabled = False
-            ConnectToolStripMenuItem.Enabled = False
+            MonitorToolStripMenuItem.Enabled = False
             AboutToolStripMenuItem.Enabled = False
             TextBoxDescription.Enabled = False
         End If
@@ -159,13 +159,13 @@ Label_Exit:
             ButtonRead.Enabled = True
             TabControl1.Enabled = True
             FileToolStripMenuItem.Enabled = True
-            ConnectToolStripMenuItem.Enabled = True
+            MonitorToolStripMenuItem.Enabled = True
             AboutToolStripMenuItem.Enabled = True
             TextBoxDescription.Enabled = True
         End If
     End Sub
 
-    Private Sub ConnectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConnectToolStripMenuItem.Click
+    Private Sub MonitorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MonitorToolStripMenuItem.Click
         FormMonitor.Show()
     End Sub
 

@@ -27,7 +27,7 @@ Public Class AppTests
         Ui.Run(Sub()
                    Dim f = Ui.Fresh()
                    Assert.Equal({"connected", "PDCI-15V", "32.0"}, {f.TextBoxFTconnect.Text, f.TextBoxAVRconnect.Text, f.TextBoxSoftwareVer.Text})
-                   Assert.True(f.ButtonRead.Enabled AndAlso f.ButtonProgram.Enabled AndAlso f.ConnectToolStripMenuItem.Enabled)
+                   Assert.True(f.ButtonRead.Enabled AndAlso f.ButtonProgram.Enabled AndAlso f.MonitorToolStripMenuItem.Enabled)
                    Assert.True(f.ReadProtect.Visible)
 
                    ' Read protection came with version 32.
@@ -41,7 +41,7 @@ Public Class AppTests
                    DalveLin.avr_mod.avrConnectStatus = 0
                    Ui.Pump(300)
                    Assert.Equal("not supported", f.TextBoxAVRconnect.Text)
-                   Assert.False(f.ButtonRead.Enabled OrElse f.ButtonProgram.Enabled OrElse f.ConnectToolStripMenuItem.Enabled)
+                   Assert.False(f.ButtonRead.Enabled OrElse f.ButtonProgram.Enabled OrElse f.MonitorToolStripMenuItem.Enabled)
                End Sub)
     End Sub
 

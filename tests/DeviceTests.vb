@@ -93,7 +93,7 @@ Public Class DeviceTests
                    Dim f = Ui.Fresh()
                    ' rpm 3000, PV 45, TPS 80, maps 2 and 1, power jets 30 and 40, shift light, rev limit, PV error 2, 12.5 degrees
                    Ui.Poke(Ui.Ram, 0, &HB, &HB8, 0, 0, 45, 80, 2, 1, 0, 30, 40, 0, 1, 1, 2, 0, 0, 0, 125)
-                   f.ConnectToolStripMenuItem.PerformClick()
+                   f.MonitorToolStripMenuItem.PerformClick()
                    Dim monitor = DalveLin.My.MyProject.Forms.FormMonitor
                    Assert.False(f.Enabled)
                    Ui.Tick(monitor)
