@@ -18,7 +18,6 @@ Partial Public Class Form1
         Dim x0 As Integer
         Dim y0 As Integer
         Dim draw As New ClassDrawMap
-        Dim drawPv As New ClassDrawMap
 
         x0 = 7
         y0 = 15
@@ -47,66 +46,61 @@ Partial Public Class Form1
         x0 = 7
         ' y0 = 31 leaves room for the point-number labels drawn above the rows at (31 - 18) + 1 =
         ' 14. The second row sits at 31 + 20 = 51.
-        y0 = 15 * 2 + 1
+        y0 = 31
 
-        draw.DrawPointLabel(GroupBoxPvMap1, x0 - 3, (y0 - 18) + 1, 8)
-        ' PV, power-jet and spark maps use 8 points each, while the ignition maps use 15.
-        Pv1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPvMap1, x0, y0, 8)
-        Pv1Angle = MapControlMod.CreateMapLine("pv", GroupBoxPvMap1, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPvMap1, x0 - 3, (y0 - 18) + 1, NrOfPvControls)
+        Pv1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPvMap1, x0, y0, NrOfPvControls)
+        Pv1Angle = MapControlMod.CreateMapLine("pv", GroupBoxPvMap1, x0, y0 + 20, NrOfPvControls)
 
-        draw.DrawPointLabel(GroupBoxPvMap2, x0 - 3, (y0 - 18) + 1, 8)
-        Pv2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPvMap2, x0, y0, 8)
-        Pv2Angle = MapControlMod.CreateMapLine("pv", GroupBoxPvMap2, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPvMap2, x0 - 3, (y0 - 18) + 1, NrOfPvControls)
+        Pv2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPvMap2, x0, y0, NrOfPvControls)
+        Pv2Angle = MapControlMod.CreateMapLine("pv", GroupBoxPvMap2, x0, y0 + 20, NrOfPvControls)
         '--------------------------------------------
         x0 = 7
-        y0 = 15 * 2 + 1
-        draw.DrawPointLabel(GroupBoxPj1Tps3, x0 - 3, (y0 - 18) + 1, 8)
-        Pj1Tps3Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps3, x0, y0, 8)
-        Pj1Tps3Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps3, x0, y0 + 20, 8)
+        y0 = 31
+        draw.DrawPointLabel(GroupBoxPj1Tps3, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj1Tps3Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps3, x0, y0, NrOfPjControls)
+        Pj1Tps3Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps3, x0, y0 + 20, NrOfPjControls)
 
-        draw.DrawPointLabel(GroupBoxPj1Tps2, x0 - 3, (y0 - 18) + 1, 8)
-        Pj1Tps2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps2, x0, y0, 8)
-        Pj1Tps2Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps2, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPj1Tps2, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj1Tps2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps2, x0, y0, NrOfPjControls)
+        Pj1Tps2Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps2, x0, y0 + 20, NrOfPjControls)
 
-        draw.DrawPointLabel(GroupBoxPj1Tps1, x0 - 3, (y0 - 18) + 1, 8)
-        Pj1Tps1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps1, x0, y0, 8)
-        Pj1Tps1Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps1, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPj1Tps1, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj1Tps1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj1Tps1, x0, y0, NrOfPjControls)
+        Pj1Tps1Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj1Tps1, x0, y0 + 20, NrOfPjControls)
         '--------------------------------------------
         x0 = 7
-        y0 = 15 * 2 + 1
-        draw.DrawPointLabel(GroupBoxPj2Tps3, x0 - 3, (y0 - 18) + 1, 8)
-        Pj2Tps3Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps3, x0, y0, 8)
-        Pj2Tps3Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps3, x0, y0 + 20, 8)
+        y0 = 31
+        draw.DrawPointLabel(GroupBoxPj2Tps3, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj2Tps3Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps3, x0, y0, NrOfPjControls)
+        Pj2Tps3Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps3, x0, y0 + 20, NrOfPjControls)
 
-        draw.DrawPointLabel(GroupBoxPj2Tps2, x0 - 3, (y0 - 18) + 1, 8)
-        Pj2Tps2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps2, x0, y0, 8)
-        Pj2Tps2Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps2, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPj2Tps2, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj2Tps2Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps2, x0, y0, NrOfPjControls)
+        Pj2Tps2Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps2, x0, y0 + 20, NrOfPjControls)
 
-        draw.DrawPointLabel(GroupBoxPj2Tps1, x0 - 3, (y0 - 18) + 1, 8)
-        Pj2Tps1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps1, x0, y0, 8)
-        Pj2Tps1Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps1, x0, y0 + 20, 8)
+        draw.DrawPointLabel(GroupBoxPj2Tps1, x0 - 3, (y0 - 18) + 1, NrOfPjControls)
+        Pj2Tps1Rpm = MapControlMod.CreateMapLine("rpm", GroupBoxPj2Tps1, x0, y0, NrOfPjControls)
+        Pj2Tps1Pw = MapControlMod.CreateMapLine("pv", GroupBoxPj2Tps1, x0, y0 + 20, NrOfPjControls)
         '--------------------------------------------
         Dim NudRpmL As System.Windows.Forms.NumericUpDown
         Dim NudPvL As System.Windows.Forms.NumericUpDown
         ' Spark map origin is (80, 40). Its labels go at (77, 22) and the energy row at y = 57.
-        Dim x As Integer = 40 * 2
-        Dim y As Integer = 20 * 2
+        Dim x As Integer = 80
+        Dim y As Integer = 40
 
-        draw.DrawPointLabel(GroupBoxSparkEnergy, x - 3, y - 18, 8)
-        SparkRpm = MapControlMod.CreateMapLine("rpm", GroupBoxSparkEnergy, x, y, 8)
-        SparkEnergy = MapControlMod.CreateMapLine("pv", GroupBoxSparkEnergy, x, y + 17, 8)
+        draw.DrawPointLabel(GroupBoxSparkEnergy, x - 3, y - 18, NrOfSparkControls)
+        SparkRpm = MapControlMod.CreateMapLine("rpm", GroupBoxSparkEnergy, x, y, NrOfSparkControls)
+        SparkEnergy = MapControlMod.CreateMapLine("pv", GroupBoxSparkEnergy, x, y + 17, NrOfSparkControls)
 
-        ' From here on, draw and drawPv refer to the spark-map lines. The earlier instances were
-        ' only used to draw point labels.
-        draw = SparkRpm
-        drawPv = SparkEnergy
-        For i As Integer = 1 To 8
-            NudRpmL = CType(draw.Rpm(i), System.Windows.Forms.NumericUpDown)
+        For i As Integer = 1 To NrOfSparkControls
+            NudRpmL = SparkRpm.Rpm(i)
             ' Default spark RPM points run from 8000 (i = 1) to 15000 (i = 8) in 1000 steps.
-            NudRpmL.Value = CDec(7000 + i * 1000)
+            NudRpmL.Value = 7000 + i * 1000
             NudRpmL.Minimum = 1000
 
-            NudPvL = CType(drawPv.Pv(i), System.Windows.Forms.NumericUpDown)
+            NudPvL = SparkEnergy.Pv(i)
             ' The limits are set before Value, so the default of 100 falls inside the 25 to 120
             ' range.
             NudPvL.Minimum = 25
@@ -139,9 +133,9 @@ Partial Public Class Form1
         Dim str As String
         Dim desc As String
 
-        ' Format marker, written as the decimal text of &H138 ("312"). Open accepts only files
-        ' whose DC field parses to &H138, so both places must change together.
-        desc = CStr(&H138UI)
+        ' Format marker, written as the decimal text of DEVICE_CODE ("312"). Open accepts only files
+        ' whose DC field parses to DEVICE_CODE.
+        desc = CStr(DEVICE_CODE)
 
         If device_mod.ControlRpmPointsMap1 = 1 Then
             MsgBox("Check RPM points in ignition map #1!", MsgBoxStyle.OkOnly, "Error!")
@@ -179,7 +173,7 @@ Partial Public Class Form1
         End If
 
         Try
-            str = "DN:PDCI-15V " & vbCrLf 'device name
+            str = "DN:" & DEVICE_NAME & " " & vbCrLf 'device name
             ' The space after the value is the terminator Open scans for when it reads the DC
             ' field. If it is missing, the scan runs past the end of the string and the file is
             ' reported as incompatible.
@@ -189,7 +183,7 @@ Partial Public Class Form1
             ' Open reads exactly 16 characters after "D1:", so a shorter field would make that
             ' Substring throw and the file would be rejected.
             If TextBoxDescription.Text.Length < 16 Then
-                For i As UInt32 = CUInt(TextBoxDescription.Text.Length + 1) To 16
+                For i As UInt32 = TextBoxDescription.Text.Length + 1 To 16
                     TextBoxDescription.Text += " "
                 Next
             End If
@@ -265,7 +259,7 @@ Partial Public Class Form1
                 LenDesc = GetDataLength(str, StartPosDesc) 'Get length of data read.
                 str2 = str.Substring(StartPosDesc, LenDesc)
 
-                If str2 <> "PDCI-15V" Then
+                If str2 <> DEVICE_NAME Then
                     MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
                     Exit Sub
                 End If
@@ -294,7 +288,7 @@ Partial Public Class Form1
         ' non-numeric value is incompatible too.
         str2 = str.Substring(StartPosDev, LenDesc)
 
-        If Not IsNumeric(str2) OrElse CDbl(str2) <> &H138 Then
+        If Not IsNumeric(str2) OrElse CDbl(str2) <> DEVICE_CODE Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If
@@ -332,7 +326,7 @@ Partial Public Class Form1
     Private Sub ButtonProgram_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonProgram.Click
         Dim str As String
         Dim i As UInt32
-        Dim arrValue(608 + 1440) As Byte
+        Dim arrValue(LAST_AVR_ADDR + 1440) As Byte
         Dim DataIn As String = ""
 
         ' When not connected, the method jumps past the result labels and EnableAllFunctions,
@@ -380,7 +374,7 @@ Partial Public Class Form1
 
         '---------------------------------------------
         If ReadProtect.Visible = True Then
-            AVR_SetAddress(1007)
+            AVR_SetAddress(WRITE_PROTECT_ADDR)
             If AVR_ReadEeprom() > 0 Then
                 Dim dr As DialogResult
                 dr = MsgBox("PDCI-15V is read protected. Keep read protection?", MsgBoxStyle.YesNo, "Read Protection")
@@ -402,11 +396,10 @@ Partial Public Class Form1
         ProgressBar.Value = 0
         ProgressBar.Visible = True
         '---------------------------
-        Dim descLen As Byte = 0
-        ' The description lives at address 1008 and is written before the calibration. It is then
+        ' The description lives at DESCRIPTION_ADDR and is written before the calibration. It is then
         ' read back, and a mismatch aborts with comErr = 1 before any map data is written.
-        WriteDescriptionToAvr(TextBoxDescription, 1008)
-        If TextBoxDescription.Text <> ReadDescriptionFromAvr(1008) Then
+        WriteDescriptionToAvr(TextBoxDescription, DESCRIPTION_ADDR)
+        If TextBoxDescription.Text <> ReadDescriptionFromAvr(DESCRIPTION_ADDR) Then
             comErr = 1
             GoTo error1
         End If
@@ -416,13 +409,13 @@ Partial Public Class Form1
         ' so for i = 0 the pair starts at character (0 + 9) * 2 = 18, and for i = 598 it starts at
         ' 1214.
         For i = 0 To 598
-            arrValue(i) = ConvertStrToDec(DataIn.Substring((i + 9) * 2, 2))
+            arrValue(i) = ConvertStrToDec(DataIn.Substring((i + CALIBRATION_ADDR) * 2, 2))
         Next
 
         '--------------------------------------------------
         LabelProgram.BackColor = System.Drawing.Color.Khaki
         LabelProgram.Text = "programming"
-        WriteEep(arrValue, 9, 608, ProgressBar)
+        WriteEep(arrValue, CALIBRATION_ADDR, LAST_AVR_ADDR, ProgressBar)
         If comErr = 1 Then
             GoTo error1
         End If
@@ -430,7 +423,7 @@ Partial Public Class Form1
         If ReadProtect.Visible = True Then
             ' Protection is cleared before the verification readback, because the readback must be
             ' able to read the data. It is set again further down if ReadProtect is checked.
-            AVR_SetAddress(1007)
+            AVR_SetAddress(WRITE_PROTECT_ADDR)
             AVR_WriteEeprom(0)
             AVR_ApplyNewSettings()
         End If
@@ -440,7 +433,7 @@ Partial Public Class Form1
         ' Lets the label repaint before the blocking readback starts.
         Application.DoEvents()
         '----------------------------------------
-        str = ReadEep(0, 608, ProgressBar)
+        str = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
         If DataIn.Substring(18, 1198) = str.Substring(18, 1198) Then
             AVR_ApplyNewSettings()
         Else
@@ -468,7 +461,7 @@ end1:
             ' have finished.
             If ReadProtect.Checked = True Then
                 'Set read protection
-                AVR_SetAddress(1007)
+                AVR_SetAddress(WRITE_PROTECT_ADDR)
                 AVR_WriteEeprom(1)
                 AVR_ApplyNewSettings()
             End If
@@ -481,7 +474,6 @@ error2:
     End Sub
     '---------------------------------------------------------------------------------------------------
     Private Sub ButtonRead_Click(sender As System.Object, e As System.EventArgs) Handles ButtonRead.Click
-        Dim DataRead As String
         Dim DataIn As String = ""
 
         If ftConnectStatus = 0 Then
@@ -496,7 +488,7 @@ error2:
         ' A protected unit is not read. The method goes straight to cleanup and leaves the current
         ' maps and description untouched.
         If ReadProtect.Visible = True Then
-            AVR_SetAddress(1007)
+            AVR_SetAddress(WRITE_PROTECT_ADDR)
             If AVR_ReadEeprom() > 0 Then
                 MsgBox("PDCI-15V is read protected!", MsgBoxStyle.OkOnly, "Read protected!")
                 ReadProtect.Checked = True
@@ -508,8 +500,8 @@ error2:
         '---------------------------------------------------------
         Dim Description As String
         ' The description is read twice, and differing results count as a communication error.
-        Description = ReadDescriptionFromAvr(1008)
-        If Description <> ReadDescriptionFromAvr(1008) Then
+        Description = ReadDescriptionFromAvr(DESCRIPTION_ADDR)
+        If Description <> ReadDescriptionFromAvr(DESCRIPTION_ADDR) Then
             comErr = 1
             GoTo error3
         End If
@@ -522,7 +514,7 @@ error2:
 
         ' The unit is read as hex text covering 608 bytes from address 0. ShowCalibration receives
         ' it in the same form that CollectCalibration produces.
-        DataIn = ReadEep(0, 608, ProgressBar)
+        DataIn = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
         If comErr = 1 Then
             GoTo error3
         End If
@@ -532,10 +524,9 @@ error2:
         LabelRead.Text = "verifying"
         Application.DoEvents()
 
-        DataRead = DataIn
         ' The second full read must equal the first. Otherwise the data is treated as unreliable
         ' and is not shown.
-        If DataRead <> ReadEep(0, 608, ProgressBar) Then
+        If DataIn <> ReadEep(0, LAST_AVR_ADDR, ProgressBar) Then
             comErr = 1 'verification failed
         End If
 

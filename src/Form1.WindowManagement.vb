@@ -102,13 +102,13 @@ Label_Status:
                 ' Only an exact, case-sensitive "PDCI-15V" enables reading, programming and the
                 ' monitor window; any other identity, including an empty one, shows "not
                 ' supported".
-                If AvrDeviceVerTxt = "PDCI-15V" Then
+                If AvrDeviceVerTxt = DEVICE_NAME Then
                     TextBoxAVRconnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
                     MonitorToolStripMenuItem.Enabled = True
                 End If
-                If AvrDeviceVerTxt <> "PDCI-15V" Then
+                If AvrDeviceVerTxt <> DEVICE_NAME Then
                     TextBoxAVRconnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False
@@ -516,74 +516,74 @@ Label_Exit:
         RpmLineCopy(Ign2Tps2Rpm, Ign2Tps3Rpm, NrOfIgnControls)
     End Sub
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
-        ' Pj row copies always move a fixed 8 rows, whatever point count is set, with the same
-        ' source-first argument order.
-        PvLineCopy(Pj1Tps3Pw, Pj1Tps2Pw, 8)
-        RpmLineCopy(Pj1Tps3Rpm, Pj1Tps2Rpm, 8)
+        ' Pj row copies always move all NrOfPjControls rows, whatever point count is set, with the
+        ' same source-first argument order.
+        PvLineCopy(Pj1Tps3Pw, Pj1Tps2Pw, NrOfPjControls)
+        RpmLineCopy(Pj1Tps3Rpm, Pj1Tps2Rpm, NrOfPjControls)
     End Sub
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
-        PvLineCopy(Pj1Tps2Pw, Pj1Tps1Pw, 8)
-        RpmLineCopy(Pj1Tps2Rpm, Pj1Tps1Rpm, 8)
+        PvLineCopy(Pj1Tps2Pw, Pj1Tps1Pw, NrOfPjControls)
+        RpmLineCopy(Pj1Tps2Rpm, Pj1Tps1Rpm, NrOfPjControls)
     End Sub
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
-        PvLineCopy(Pj1Tps1Pw, Pj1Tps2Pw, 8)
-        RpmLineCopy(Pj1Tps1Rpm, Pj1Tps2Rpm, 8)
+        PvLineCopy(Pj1Tps1Pw, Pj1Tps2Pw, NrOfPjControls)
+        RpmLineCopy(Pj1Tps1Rpm, Pj1Tps2Rpm, NrOfPjControls)
     End Sub
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
-        PvLineCopy(Pj1Tps2Pw, Pj1Tps3Pw, 8)
-        RpmLineCopy(Pj1Tps2Rpm, Pj1Tps3Rpm, 8)
+        PvLineCopy(Pj1Tps2Pw, Pj1Tps3Pw, NrOfPjControls)
+        RpmLineCopy(Pj1Tps2Rpm, Pj1Tps3Rpm, NrOfPjControls)
     End Sub
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
-        PvLineCopy(Pj2Tps3Pw, Pj2Tps2Pw, 8)
-        RpmLineCopy(Pj2Tps3Rpm, Pj2Tps2Rpm, 8)
+        PvLineCopy(Pj2Tps3Pw, Pj2Tps2Pw, NrOfPjControls)
+        RpmLineCopy(Pj2Tps3Rpm, Pj2Tps2Rpm, NrOfPjControls)
     End Sub
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
-        PvLineCopy(Pj2Tps2Pw, Pj2Tps1Pw, 8)
-        RpmLineCopy(Pj2Tps2Rpm, Pj2Tps1Rpm, 8)
+        PvLineCopy(Pj2Tps2Pw, Pj2Tps1Pw, NrOfPjControls)
+        RpmLineCopy(Pj2Tps2Rpm, Pj2Tps1Rpm, NrOfPjControls)
     End Sub
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
-        PvLineCopy(Pj2Tps1Pw, Pj2Tps2Pw, 8)
-        RpmLineCopy(Pj2Tps1Rpm, Pj2Tps2Rpm, 8)
+        PvLineCopy(Pj2Tps1Pw, Pj2Tps2Pw, NrOfPjControls)
+        RpmLineCopy(Pj2Tps1Rpm, Pj2Tps2Rpm, NrOfPjControls)
     End Sub
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
-        PvLineCopy(Pj2Tps2Pw, Pj2Tps3Pw, 8)
-        RpmLineCopy(Pj2Tps2Rpm, Pj2Tps3Rpm, 8)
+        PvLineCopy(Pj2Tps2Pw, Pj2Tps3Pw, NrOfPjControls)
+        RpmLineCopy(Pj2Tps2Rpm, Pj2Tps3Rpm, NrOfPjControls)
     End Sub
 
     'CopymappvmapP1ToPV2
     Private Sub CopyMapPVMap1To2_Click(sender As Object, e As EventArgs) Handles CopyMapPVMap1To2.Click
         'It copies table #1 in TCT to table #2
-        PvLineCopy(Pv1Angle, Pv2Angle, 8)
-        ' The PV values go through PvLineCopy and the rpm values through RpmLineCopy; both copy a
-        ' fixed 8 rows.
-        RpmLineCopy(Pv1Rpm, Pv2Rpm, 8)
+        PvLineCopy(Pv1Angle, Pv2Angle, NrOfPvControls)
+        ' The PV values go through PvLineCopy and the rpm values through RpmLineCopy; both copy all
+        ' NrOfPvControls rows.
+        RpmLineCopy(Pv1Rpm, Pv2Rpm, NrOfPvControls)
     End Sub
     Private Sub CopyMapPVMap2To1_Click(sender As Object, e As EventArgs) Handles CopyMapPVMap2To1.Click
         'It copies table #2 in TCT to table #1
-        PvLineCopy(Pv2Angle, Pv1Angle, 8)
-        RpmLineCopy(Pv2Rpm, Pv1Rpm, 8)
+        PvLineCopy(Pv2Angle, Pv1Angle, NrOfPvControls)
+        RpmLineCopy(Pv2Rpm, Pv1Rpm, NrOfPvControls)
     End Sub
 
     Private Sub CopyMapPJMap1To2_Click(sender As Object, e As EventArgs) Handles CopyMapPJMap1To2.Click
         'It copies table #1 to table #2
         'Copy is performed in all three tables (tps 0%-33%, tps 34%-66% and tps 67%-100%)
-        RpmLineCopy(Pj1Tps1Rpm, Pj2Tps1Rpm, 8)
-        RpmLineCopy(Pj1Tps2Rpm, Pj2Tps2Rpm, 8)
-        RpmLineCopy(Pj1Tps3Rpm, Pj2Tps3Rpm, 8)
-        PvLineCopy(Pj1Tps1Pw, Pj2Tps1Pw, 8)
-        PvLineCopy(Pj1Tps2Pw, Pj2Tps2Pw, 8)
-        PvLineCopy(Pj1Tps3Pw, Pj2Tps3Pw, 8)
+        RpmLineCopy(Pj1Tps1Rpm, Pj2Tps1Rpm, NrOfPjControls)
+        RpmLineCopy(Pj1Tps2Rpm, Pj2Tps2Rpm, NrOfPjControls)
+        RpmLineCopy(Pj1Tps3Rpm, Pj2Tps3Rpm, NrOfPjControls)
+        PvLineCopy(Pj1Tps1Pw, Pj2Tps1Pw, NrOfPjControls)
+        PvLineCopy(Pj1Tps2Pw, Pj2Tps2Pw, NrOfPjControls)
+        PvLineCopy(Pj1Tps3Pw, Pj2Tps3Pw, NrOfPjControls)
 
     End Sub
     Private Sub CopyMapPJMap2To1_Click(sender As Object, e As EventArgs) Handles CopyMapPJMap2To1.Click
         'It copies table #2 to table #1
         'Copy is performed in all three tables (tps 0%-33%, tps 34%-66% and tps 67%-100%)
-        RpmLineCopy(Pj2Tps1Rpm, Pj1Tps1Rpm, 8)
-        RpmLineCopy(Pj2Tps2Rpm, Pj1Tps2Rpm, 8)
-        RpmLineCopy(Pj2Tps3Rpm, Pj1Tps3Rpm, 8)
-        PvLineCopy(Pj2Tps1Pw, Pj1Tps1Pw, 8)
-        PvLineCopy(Pj2Tps2Pw, Pj1Tps2Pw, 8)
-        PvLineCopy(Pj2Tps3Pw, Pj1Tps3Pw, 8)
+        RpmLineCopy(Pj2Tps1Rpm, Pj1Tps1Rpm, NrOfPjControls)
+        RpmLineCopy(Pj2Tps2Rpm, Pj1Tps2Rpm, NrOfPjControls)
+        RpmLineCopy(Pj2Tps3Rpm, Pj1Tps3Rpm, NrOfPjControls)
+        PvLineCopy(Pj2Tps1Pw, Pj1Tps1Pw, NrOfPjControls)
+        PvLineCopy(Pj2Tps2Pw, Pj1Tps2Pw, NrOfPjControls)
+        PvLineCopy(Pj2Tps3Pw, Pj1Tps3Pw, NrOfPjControls)
     End Sub
 
     Private Sub TpsEnable_CheckedChanged(sender As Object, e As EventArgs) Handles TpsEnable.CheckedChanged

@@ -235,7 +235,7 @@ Skip_Rpm:
         If Timer1.Enabled = False Then Exit Sub
 
         ' Discards unread received bytes before the main window resumes polling.
-        Call FT_Purge(ftHandle, 1)
+        Call FT_Purge(ftHandle, FT_PURGE_RX)
 
         Timer1.Enabled = False
 

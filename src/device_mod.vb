@@ -174,30 +174,30 @@ Module device_mod
             ' addr=14
             Form1.IgnMap.Text = ConvertStrToDec(dataString.Substring(28, 2))
             ' Ign TPS1 MAP1 - addr 45
-            ShowAngleArray(Form1.Ign1Tps1Angle, 15, 45, dataString)
+            ShowAngleArray(Form1.Ign1Tps1Angle, Form1.NrOfIgnControls, 45, dataString)
             ' Ign TPS1 MAP2 - addr 75
-            ShowAngleArray(Form1.Ign2Tps1Angle, 15, 75, dataString)
+            ShowAngleArray(Form1.Ign2Tps1Angle, Form1.NrOfIgnControls, 75, dataString)
             ' Ign TPS2 MAP1 - addr 135
-            ShowAngleArray(Form1.Ign1Tps2Angle, 15, 135, dataString)
+            ShowAngleArray(Form1.Ign1Tps2Angle, Form1.NrOfIgnControls, 135, dataString)
             ' Ign TPS2 MAP2 - addr 165
-            ShowAngleArray(Form1.Ign2Tps2Angle, 15, 165, dataString)
+            ShowAngleArray(Form1.Ign2Tps2Angle, Form1.NrOfIgnControls, 165, dataString)
             ' Ign TPS3 MAP1 - addr 225
-            ShowAngleArray(Form1.Ign1Tps3Angle, 15, 225, dataString)
+            ShowAngleArray(Form1.Ign1Tps3Angle, Form1.NrOfIgnControls, 225, dataString)
             ' Ign TPS3 MAP2 - addr 255
-            ShowAngleArray(Form1.Ign2Tps3Angle, 15, 255, dataString)
+            ShowAngleArray(Form1.Ign2Tps3Angle, Form1.NrOfIgnControls, 255, dataString)
 
             ' Ign rpm TPS1 MAP1 - addr 300
-            ShowRpmArray(Form1.Ign1Tps1Rpm, 15, 300, dataString)
+            ShowRpmArray(Form1.Ign1Tps1Rpm, Form1.NrOfIgnControls, 300, dataString)
             ' Ign rpm TPS1 MAP2 - addr 315
-            ShowRpmArray(Form1.Ign2Tps1Rpm, 15, 315, dataString)
+            ShowRpmArray(Form1.Ign2Tps1Rpm, Form1.NrOfIgnControls, 315, dataString)
             ' Ign rpm TPS2 MAP1 - addr 345
-            ShowRpmArray(Form1.Ign1Tps2Rpm, 15, 345, dataString)
+            ShowRpmArray(Form1.Ign1Tps2Rpm, Form1.NrOfIgnControls, 345, dataString)
             ' Ign rpm TPS2 MAP2 - addr 360
-            ShowRpmArray(Form1.Ign2Tps2Rpm, 15, 360, dataString)
+            ShowRpmArray(Form1.Ign2Tps2Rpm, Form1.NrOfIgnControls, 360, dataString)
             ' Ign rpm TPS3 MAP1 - addr 390
-            ShowRpmArray(Form1.Ign1Tps3Rpm, 15, 390, dataString)
+            ShowRpmArray(Form1.Ign1Tps3Rpm, Form1.NrOfIgnControls, 390, dataString)
             ' Ign rpm TPS3 MAP2 - addr 405
-            ShowRpmArray(Form1.Ign2Tps3Rpm, 15, 405, dataString)
+            ShowRpmArray(Form1.Ign2Tps3Rpm, Form1.NrOfIgnControls, 405, dataString)
             ' addr=421
             Form1.NrIgnPointsMap1.Text = ConvertStrToDec(dataString.Substring(842, 2))
             ' addr=422
@@ -209,29 +209,29 @@ Module device_mod
             ' addr=426
             Form1.TpsOpen.Text = Convert16StrToDec(dataString.Substring(852, 4))
             ' Pj1 rpm TPS1 - addr 428
-            ShowRpmArray(Form1.Pj1Tps1Rpm, 8, 428, dataString)
+            ShowRpmArray(Form1.Pj1Tps1Rpm, Form1.NrOfPjControls, 428, dataString)
             ' Pj1 rpm TPS2 - addr 436
-            ShowRpmArray(Form1.Pj1Tps2Rpm, 8, 436, dataString)
+            ShowRpmArray(Form1.Pj1Tps2Rpm, Form1.NrOfPjControls, 436, dataString)
             ' Pj1 rpm TPS3 - addr 444
-            ShowRpmArray(Form1.Pj1Tps3Rpm, 8, 444, dataString)
+            ShowRpmArray(Form1.Pj1Tps3Rpm, Form1.NrOfPjControls, 444, dataString)
             ' Pj1 pulse width TPS1 - addr 452
-            ShowPercentArray(Form1.Pj1Tps1Pw, 8, 452, dataString)
+            ShowPercentArray(Form1.Pj1Tps1Pw, Form1.NrOfPjControls, 452, dataString)
             ' Pj1 pulse width TPS2 - addr 460
-            ShowPercentArray(Form1.Pj1Tps2Pw, 8, 460, dataString)
+            ShowPercentArray(Form1.Pj1Tps2Pw, Form1.NrOfPjControls, 460, dataString)
             ' Pj1 pulse width TPS3 - addr 468
-            ShowPercentArray(Form1.Pj1Tps3Pw, 8, 468, dataString)
+            ShowPercentArray(Form1.Pj1Tps3Pw, Form1.NrOfPjControls, 468, dataString)
             ' Pj2 rpm TPS1 - addr 476
-            ShowRpmArray(Form1.Pj2Tps1Rpm, 8, 476, dataString)
+            ShowRpmArray(Form1.Pj2Tps1Rpm, Form1.NrOfPjControls, 476, dataString)
             ' Pj2 rpm TPS2 - addr 484
-            ShowRpmArray(Form1.Pj2Tps2Rpm, 8, 484, dataString)
+            ShowRpmArray(Form1.Pj2Tps2Rpm, Form1.NrOfPjControls, 484, dataString)
             ' Pj2 rpm TPS3 - addr 492
-            ShowRpmArray(Form1.Pj2Tps3Rpm, 8, 492, dataString)
+            ShowRpmArray(Form1.Pj2Tps3Rpm, Form1.NrOfPjControls, 492, dataString)
             ' Pj2 pulse width TPS1 - addr 500
-            ShowPercentArray(Form1.Pj2Tps1Pw, 8, 500, dataString)
+            ShowPercentArray(Form1.Pj2Tps1Pw, Form1.NrOfPjControls, 500, dataString)
             ' Pj2 pulse width TPS2 - addr 508
-            ShowPercentArray(Form1.Pj2Tps2Pw, 8, 508, dataString)
+            ShowPercentArray(Form1.Pj2Tps2Pw, Form1.NrOfPjControls, 508, dataString)
             ' Pj2 pulse width TPS3 - addr 516
-            ShowPercentArray(Form1.Pj2Tps3Pw, 8, 516, dataString)
+            ShowPercentArray(Form1.Pj2Tps3Pw, Form1.NrOfPjControls, 516, dataString)
             ' addr=524
             Form1.ShiftLight.Text = ConvertStrToDec(dataString.Substring(1048, 2)) * 100
             ' addr=525
@@ -259,21 +259,21 @@ Module device_mod
             ' addr=539
             Form1.PvMap2Points.Text = ConvertStrToDec(dataString.Substring(1078, 2))
             ' Pv1 Angle - addr 548
-            ShowPercentArray(Form1.Pv1Angle, 8, 548, dataString)
+            ShowPercentArray(Form1.Pv1Angle, Form1.NrOfPvControls, 548, dataString)
             ' Pv2 Angle - addr 556
-            ShowPercentArray(Form1.Pv2Angle, 8, 556, dataString)
+            ShowPercentArray(Form1.Pv2Angle, Form1.NrOfPvControls, 556, dataString)
             ' Pv1 rpm- addr 572
-            ShowRpmArray(Form1.Pv1Rpm, 8, 572, dataString)
+            ShowRpmArray(Form1.Pv1Rpm, Form1.NrOfPvControls, 572, dataString)
             ' Pv2 rpm- addr 580
-            ShowRpmArray(Form1.Pv2Rpm, 8, 580, dataString)
+            ShowRpmArray(Form1.Pv2Rpm, Form1.NrOfPvControls, 580, dataString)
             ' addr=588
             Form1.PvMapSw.Checked = ConvertStrToDec(dataString.Substring(1176, 2))
             ' addr=589
             Form1.HighLevelStop.Checked = ConvertStrToDec(dataString.Substring(1178, 2))
             ' Spark energy - addr 590
-            ShowPercentArray(Form1.SparkEnergy, 8, 590, dataString)
+            ShowPercentArray(Form1.SparkEnergy, Form1.NrOfSparkControls, 590, dataString)
             ' Spark rpm - addr 598
-            ShowRpmArray(Form1.SparkRpm, 8, 598, dataString)
+            ShowRpmArray(Form1.SparkRpm, Form1.NrOfSparkControls, 598, dataString)
             ' addr=606
             Form1.IgnMap3D.Checked = ConvertStrToDec(dataString.Substring(1212, 2))
             ' addr=607
