@@ -61,33 +61,28 @@ Module ChartPjMapMod
     Public Sub DrawPjChart()
         ' Redraws both map charts from the entry fields. ChartPjInit must run first so the named
         ' series exist.
-        Dim RpmTemp As ClassDrawMap
         Dim ValueTemp As NumericUpDown
         Dim PvTemp(9) As Decimal
         Dim RpmMax As UInt16 = 0
-        Dim RpmVal((9)) As UInt16
+        Dim RpmVal(9) As UInt16
         ' Any failure ends the draw here with no message, for example an entry that does not fit
         ' UInt16 or a series name that is not found. Series not yet bound keep their earlier
         ' points.
         Try
-            RpmTemp = Form1.Pj1Tps1Rpm
             ' Only entry 8 of each band is compared, so the shared axis end takes the last entry
             ' as the highest rpm. Example: last entries 9000, 9500 and 10000 give an axis from 0
             ' to 10500.
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj1Tps1Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj1Tps2Rpm
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj1Tps2Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj1Tps3Rpm
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj1Tps3Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj1Tps1Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj1Tps1Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             ' Slots 0 and 9 are added ends around the eight entries, so every band's curve spans
@@ -96,9 +91,8 @@ Module ChartPjMapMod
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj1Tps1Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj1Tps1Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             ' Copying the end values makes the curve run flat from 0 rpm to the first entry, and
@@ -111,36 +105,32 @@ Module ChartPjMapMod
 
             ' RpmVal and PvTemp are reused for each band. Slots 1 to 8 are overwritten and the end
             ' slots are set again.
-            RpmTemp = Form1.Pj1Tps2Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj1Tps2Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             RpmVal(0) = 0
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj1Tps2Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj1Tps2Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)
             PvTemp(9) = PvTemp(8)
             Form1.ChartPj1Map.Series("TPS 34-66%").Points.DataBindXY(RpmVal, {PvTemp})
 
-            RpmTemp = Form1.Pj1Tps3Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj1Tps3Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             RpmVal(0) = 0
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj1Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj1Tps3Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj1Tps3Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)
@@ -149,66 +139,57 @@ Module ChartPjMapMod
 
             ' RpmMax still holds the Pj1 maximum, so the Pj2 axis always reaches at least as far
             ' as the Pj1 axis.
-            RpmTemp = Form1.Pj2Tps1Rpm
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj2Tps1Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj2Tps2Rpm
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj2Tps2Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj2Tps3Rpm
-            ValueTemp = RpmTemp.Rpm.Item(8)
+            ValueTemp = Form1.Pj2Tps3Rpm.Rpm.Item(8)
             If ValueTemp.Value > RpmMax Then RpmMax = ValueTemp.Value
 
-            RpmTemp = Form1.Pj2Tps1Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj2Tps1Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             RpmVal(0) = 0
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj2Tps1Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj2Tps1Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)
             PvTemp(9) = PvTemp(8)
             Form1.ChartPj2Map.Series("TPS 0-33%").Points.DataBindXY(RpmVal, {PvTemp})
 
-            RpmTemp = Form1.Pj2Tps2Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj2Tps2Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             RpmVal(0) = 0
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj2Tps2Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj2Tps2Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)
             PvTemp(9) = PvTemp(8)
             Form1.ChartPj2Map.Series("TPS 34-66%").Points.DataBindXY(RpmVal, {PvTemp})
 
-            RpmTemp = Form1.Pj2Tps3Rpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = Form1.Pj2Tps3Rpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             RpmVal(0) = 0
             RpmVal(9) = RpmMax + 500
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             Form1.ChartPj2Map.ChartAreas(0).AxisX.Maximum = RpmMax + 500
-            RpmTemp = Form1.Pj2Tps3Pw
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = Form1.Pj2Tps3Pw.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)

@@ -53,11 +53,11 @@ Module ChartPvMod
             With Form1.Pv1Rpm
                 ' The last entered point of each map is taken as its highest speed, and the shared
                 ' axis must cover the larger of the two maps.
-                Dim nud As NumericUpDown = CType(.Rpm(Form1.PvMap1Points.Value), NumericUpDown)
+                Dim nud As NumericUpDown = .Rpm(Form1.PvMap1Points.Value)
                 If nud.Value > maxRpm Then maxRpm = nud.Value
             End With
             With Form1.Pv2Rpm
-                Dim nud As NumericUpDown = CType(.Rpm(Form1.PvMap2Points.Value), NumericUpDown)
+                Dim nud As NumericUpDown = .Rpm(Form1.PvMap2Points.Value)
                 If nud.Value > maxRpm Then maxRpm = nud.Value
             End With
 
@@ -67,8 +67,7 @@ Module ChartPvMod
 
             With Form1.Pv1Rpm
                 For index As Byte = 1 To Form1.PvMap1Points.Value
-                    Dim nud As NumericUpDown
-                    nud = CType(.Rpm(index), NumericUpDown)
+                    Dim nud As NumericUpDown = .Rpm(index)
                     rpm(index) = nud.Value
                 Next
 
@@ -85,8 +84,7 @@ Module ChartPvMod
 
             With Form1.Pv1Angle
                 For index As Byte = 1 To Form1.PvMap1Points.Value
-                    Dim nud As NumericUpDown
-                    nud = CType(.Pv(index), NumericUpDown)
+                    Dim nud As NumericUpDown = .Pv(index)
                     pv(index) = nud.Value
                 Next
 
@@ -105,7 +103,7 @@ Module ChartPvMod
 
             With Form1.Pv2Rpm
                 For index As Byte = 1 To Form1.PvMap2Points.Value
-                    Dim nud As NumericUpDown = CType(.Rpm(index), NumericUpDown)
+                    Dim nud As NumericUpDown = .Rpm(index)
                     rpm(index) = nud.Value
                 Next
                 rpm(0) = 0
@@ -117,8 +115,7 @@ Module ChartPvMod
 
             With Form1.Pv2Angle
                 For index As Byte = 1 To Form1.PvMap2Points.Value
-                    Dim nud As NumericUpDown
-                    nud = CType(.Pv(index), NumericUpDown)
+                    Dim nud As NumericUpDown = .Pv(index)
                     pv(index) = nud.Value
                 Next
 

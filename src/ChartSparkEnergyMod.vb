@@ -24,14 +24,12 @@ Module ChartSparkEnergyMod
     ''' There is no Try here, so a conversion failure reaches the caller.
     ''' </summary>
     Public Sub DrawSparkEnergyChart()
-        Dim RpmTemp As ClassDrawMap
         Dim ValueTemp As NumericUpDown
         Dim PvTemp(9) As Decimal
-        Dim RpmVal((9)) As UInt16
+        Dim RpmVal(9) As UInt16
         With Form1
-            RpmTemp = .SparkRpm
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Rpm.Item(i)
+                ValueTemp = .SparkRpm.Rpm.Item(i)
                 RpmVal(i) = ValueTemp.Value
             Next
             ' Entry 1 must be at least 500, or the negative result does not fit UInt16 and throws.
@@ -48,9 +46,8 @@ Module ChartSparkEnergyMod
 
             .ChartSparkEnergy.ChartAreas(0).AxisX.Minimum = RpmVal(0)
             .ChartSparkEnergy.ChartAreas(0).AxisX.Maximum = RpmVal(8) + 1000
-            RpmTemp = .SparkEnergy
             For i As Byte = 1 To 8
-                ValueTemp = RpmTemp.Pv.Item(i)
+                ValueTemp = .SparkEnergy.Pv.Item(i)
                 PvTemp(i) = ValueTemp.Value
             Next
             PvTemp(0) = PvTemp(1)

@@ -210,7 +210,6 @@ Label_Exit:
         ' Enables rows 1 to the point count and disables the rows above it in all six ignition row
         ' sets (rpm and angle for each TPS set of both maps) and in both PV tables. It does
         ' nothing until LoadInit is set, so value changes raised during loading are ignored.
-        Dim mapPtr As ClassDrawMap
         Dim nud As NumericUpDown
 
         If Not LoadInit Then Exit Sub
@@ -222,23 +221,17 @@ Label_Exit:
             ' adding the bound.
             If RowCounter < 16 Then
                 'Ignition Table #1
-                mapPtr = Ign1Tps1Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign1Tps1Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign1Tps2Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign1Tps2Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign1Tps3Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign1Tps3Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign1Tps1Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign1Tps1Angle.Angle(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign1Tps2Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign1Tps2Angle.Angle(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign1Tps3Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign1Tps3Angle.Angle(RowCounter)
                 nud.Enabled = False
             End If
         Next
@@ -246,23 +239,17 @@ Label_Exit:
         ' disabled.
         For RowCounter As Integer = 1 To NrIgnPointsMap1.Value
             'Ignition Table #1
-            mapPtr = Ign1Tps1Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign1Tps1Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign1Tps2Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign1Tps2Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign1Tps3Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign1Tps3Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign1Tps1Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign1Tps1Angle.Angle(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign1Tps2Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign1Tps2Angle.Angle(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign1Tps3Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign1Tps3Angle.Angle(RowCounter)
             nud.Enabled = True
         Next
 
@@ -271,46 +258,34 @@ Label_Exit:
             If RowCounter < 16 Then
 
                 'Ignition Table #2
-                mapPtr = Ign2Tps1Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign2Tps1Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign2Tps2Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign2Tps2Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign2Tps3Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Ign2Tps3Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign2Tps1Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign2Tps1Angle.Angle(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign2Tps2Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign2Tps2Angle.Angle(RowCounter)
                 nud.Enabled = False
-                mapPtr = Ign2Tps3Angle
-                nud = mapPtr.Angle(RowCounter)
+                nud = Ign2Tps3Angle.Angle(RowCounter)
                 nud.Enabled = False
             End If
         Next
 
         For RowCounter As Integer = 1 To NrIgnPointsMap2.Value
             'Ignition Table #2
-            mapPtr = Ign2Tps1Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign2Tps1Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign2Tps2Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign2Tps2Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign2Tps3Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Ign2Tps3Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign2Tps1Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign2Tps1Angle.Angle(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign2Tps2Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign2Tps2Angle.Angle(RowCounter)
             nud.Enabled = True
-            mapPtr = Ign2Tps3Angle
-            nud = mapPtr.Angle(RowCounter)
+            nud = Ign2Tps3Angle.Angle(RowCounter)
             nud.Enabled = True
         Next
 
@@ -320,43 +295,35 @@ Label_Exit:
             ' disabled. PV value controls are reached through Pv(), not Angle().
             If RowCounter < 9 Then
                 'Press table #1
-                mapPtr = Pv1Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Pv1Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Pv1Angle
-                nud = mapPtr.Pv(RowCounter)
+                nud = Pv1Angle.Pv(RowCounter)
                 nud.Enabled = False
             End If
         Next
         ' Re-enables PV rows 1 to the point count after a larger count is chosen.
         For RowCounter As Integer = 1 To PvMap1Points.Value
             'Press table #1
-            mapPtr = Pv1Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Pv1Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Pv1Angle
-            nud = mapPtr.Pv(RowCounter)
+            nud = Pv1Angle.Pv(RowCounter)
             nud.Enabled = True
         Next
 
         For RowCounter As Integer = 9 To Convert.ToInt32(PvMap2Points.Value + 1) Step -1
             If RowCounter < 9 Then
                 'Press table #2
-                mapPtr = Pv2Rpm
-                nud = mapPtr.Rpm(RowCounter)
+                nud = Pv2Rpm.Rpm(RowCounter)
                 nud.Enabled = False
-                mapPtr = Pv2Angle
-                nud = mapPtr.Pv(RowCounter)
+                nud = Pv2Angle.Pv(RowCounter)
                 nud.Enabled = False
             End If
         Next
         For RowCounter As Integer = 1 To PvMap2Points.Value
             'Press table #2
-            mapPtr = Pv2Rpm
-            nud = mapPtr.Rpm(RowCounter)
+            nud = Pv2Rpm.Rpm(RowCounter)
             nud.Enabled = True
-            mapPtr = Pv2Angle
-            nud = mapPtr.Pv(RowCounter)
+            nud = Pv2Angle.Pv(RowCounter)
             nud.Enabled = True
         Next
 

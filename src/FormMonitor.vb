@@ -5,8 +5,6 @@ Public Class FormMonitor
     'Subroutine di monitoring
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim i As Byte
-
         Dim Rx_str As String
         Dim Value As Decimal
         Dim Str As String

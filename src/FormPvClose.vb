@@ -7,7 +7,7 @@ Public Class FormPvClose
         AVR_SetAddress(413)
         ' The two EEPROM reads are combined as low byte then high byte, so 0xE8 then 0x03 gives
         ' 232 + 3*256 = 1000. This is the value restored on close.
-        avrPVclose = AVR_ReadEeprom() + CInt(AVR_ReadEeprom() * 256)
+        avrPVclose = AVR_ReadEeprom() + AVR_ReadEeprom() * 256
         ClosePosition.Value = Form1.PvClosePosition.Value
         TestPvClose(ClosePosition.Value)
         ButtonOk.Enabled = True

@@ -7,7 +7,7 @@ Public Class FormPvOpen
         AVR_SetAddress(415)
         ' Low byte then high byte, e.g. 0x20 then 0x03 gives 32 + 3*256 = 800. This is the value
         ' restored on close.
-        avrPVopen = AVR_ReadEeprom() + CInt(AVR_ReadEeprom() * 256)
+        avrPVopen = AVR_ReadEeprom() + AVR_ReadEeprom() * 256
         OpenPosition.Value = Form1.PvOpenPosition.Value
         TestPvOpen(OpenPosition.Value)
         ' Address 0 is set to 100 only after the position test. Closing sets it back to 0.

@@ -106,8 +106,6 @@ Module device_mod
     ''' of a degree.
     ''' </summary>
     Private Sub ShowAngleArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim j As Integer = 0
-
         With array
             Dim Ctrl As NumericUpDown
             For i As Byte = 0 To NrOfControls - 1
@@ -124,8 +122,6 @@ Module device_mod
     ''' of rpm.
     ''' </summary>
     Private Sub ShowRpmArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim j As Integer = 0
-
         With array
             Dim Ctrl As NumericUpDown
             For i As Byte = 0 To NrOfControls - 1
@@ -142,8 +138,6 @@ Module device_mod
     ''' power-jet pulse widths, PV angles and spark energy.
     ''' </summary>
     Private Sub ShowPercentArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim j As Integer = 0
-
         With array
             Dim Ctrl As NumericUpDown
             For i As Byte = 0 To NrOfControls - 1
@@ -158,8 +152,6 @@ Module device_mod
     ''' offset 1216, so a shorter string fails partway.
     ''' </summary>
     Public Sub ShowCalibration(ByVal dataString As String)
-        Dim i As Integer = 0
-
         ' The first copy of each duplicated table (addresses 15, 105, 195, 285, 330, 375, 420,
         ' 537, 540, 564) is skipped. Each duplicated table is read from its second slot.
         Try
